@@ -1,0 +1,19 @@
+Module modFunc
+    Private Declare Function GetDeviceCaps Lib "gdi32.dll" (ByVal hdc As IntPtr, ByVal nIndex As Integer) As Integer
+    Private Const DESKTOPVERTRES As Integer = 117 '當前像素數
+    Private Const DESKTOPHORZRES As Integer = 118 '當前像素數
+    
+    ''' <summary>
+    ''' DESKTOPHORZRES and DESKTOPVERTRES report physical pixels, unaffected by DPI scaling.
+    ''' </summary>
+    Public Sub GetScreenSize()
+        Using DC As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            Dim x As IntPtr = DC.GetHdc
+            Dim s As Size = New Size(GetDeviceCaps(x, DESKTOPHORZRES), GetDeviceCaps(x, DESKTOPVERTRES))
+            ' The HDC must be released before the Graphics is disposed.
+            DC.ReleaseHdc(x)
+            frmMain.RealScreenH = CInt(s.Height.ToString())
+            frmMain.RealScreenW = CInt(s.Width.ToString())
+        End Using
+    End Sub
+End Module
