@@ -23,8 +23,8 @@ Public Class frmMain
 
     Public RealScreenH As Integer ' 顯示器實際解析度
     Public RealScreenW As Integer ' 顯示器實際解析度
-    Public ImagePath As String = Application.StartupPath + "\Image\Autopatch\MY\"
-    Private AOoptFilePath As String = Application.StartupPath + "\ini\" + "AutopatchOption.opt"
+    Public ImagePath As String = Application.StartupPath + "/Image/Autopatch/MY/"
+    Private AOoptFilePath As String = Application.StartupPath + "/ini/" + "AutopatchOption.opt"
     Public WindowMode As Integer
     Public WindowWSize As Integer
     Public WindowHSize As Integer
@@ -226,6 +226,7 @@ Label_Error:
     End Sub
 
     Private Sub pbxMini_Click(sender As Object, e As System.EventArgs) Handles pbxMini.Click
+        WindowState = FormWindowState.Minimized
     End Sub
 
     Private Sub pbxClose_Click(sender As Object, e As System.EventArgs) Handles pbxClose.Click

@@ -14,7 +14,7 @@ Public Class frmSetting
             pbxTitan.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "Choice0.bmp")
         End If
         ' UsingBig5 0 selects BIG5 and any nonzero value selects GB2312.
-        If frmMain.UsingBig5 = 0 Then
+        If frmMain.UsingBig5 <> 0 Then
             pbxBIG5.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "Choice0.bmp")
             pbxGB2312.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "Choice1.bmp")
         Else
