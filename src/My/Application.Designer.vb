@@ -4,7 +4,6 @@ Option Explicit On
 
 Namespace My
 
-    'NOTE: This file is auto-generated; do not modify it directly.
     Partial Friend Class MyApplication
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()> _
