@@ -143,8 +143,12 @@ Label_Error:
 
     Private Sub frmMain_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         ' Moving over the form background resets the hover images to their idle state.
-        pbxClose.BackgroundImage = Image.FromFile(ImagePath + "Close0.bmp")
-        pbxGameSetting.BackgroundImage = Image.FromFile(ImagePath + "Setting2.bmp")
+        Using previous As Image = pbxClose.BackgroundImage
+            pbxClose.BackgroundImage = Image.FromFile(ImagePath + "Close0.bmp")
+        End Using
+        Using previous As Image = pbxGameSetting.BackgroundImage
+            pbxGameSetting.BackgroundImage = Image.FromFile(ImagePath + "Setting2.bmp")
+        End Using
     End Sub
 
     '********設定按鈕*************
@@ -163,7 +167,9 @@ Label_Error:
             Return
         End If
 
-        pbxGameSetting.BackgroundImage = Image.FromFile(ImagePath + "Setting1.bmp")
+        Using previous As Image = pbxGameSetting.BackgroundImage
+            pbxGameSetting.BackgroundImage = Image.FromFile(ImagePath + "Setting1.bmp")
+        End Using
     End Sub
 
 
@@ -214,7 +220,9 @@ Label_Error:
             Return
         End If
 
-        pbxClose.BackgroundImage = Image.FromFile(ImagePath + "Close1.bmp")
+        Using previous As Image = pbxClose.BackgroundImage
+            pbxClose.BackgroundImage = Image.FromFile(ImagePath + "Close1.bmp")
+        End Using
     End Sub
 
     Private Sub pbxClose_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles pbxClose.MouseUp

@@ -40,7 +40,9 @@ Public Class frmSetting
     ''' Moving from the button back onto the form restores the idle image.
     ''' </summary>
     Private Sub frmSetting_MouseMove(sender As Object, e As MouseEventArgs) Handles MyBase.MouseMove
-        pbxSaveSetting.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "SettingSave2.bmp")
+        Using previous As System.Drawing.Image = pbxSaveSetting.BackgroundImage
+            pbxSaveSetting.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "SettingSave2.bmp")
+        End Using
     End Sub
 
     Private Sub pbxSaveSetting_MouseDown(sender As Object, e As MouseEventArgs) Handles pbxSaveSetting.MouseDown
@@ -53,7 +55,9 @@ Public Class frmSetting
         If e.Button = MouseButtons.Left Then
             Return
         End If
-        pbxSaveSetting.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "SettingSave1.bmp")
+        Using previous As System.Drawing.Image = pbxSaveSetting.BackgroundImage
+            pbxSaveSetting.BackgroundImage = System.Drawing.Image.FromFile(frmMain.ImagePath & "SettingSave1.bmp")
+        End Using
     End Sub
 
     Private Sub pbxSaveSetting_MouseUp(sender As Object, e As MouseEventArgs) Handles pbxSaveSetting.MouseUp

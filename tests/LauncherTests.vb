@@ -193,11 +193,14 @@ Public Class LauncherTests
     End Sub
 
     <Fact>
-    Public Sub Drag_MouseDownOnTheBackground_ClosesTheResolutionList()
+    Public Sub Background_MouseDownClosesTheResolutionList_MouseMoveFreesTheReplacedImages()
         Dim main = Open(Defaults)
         Click(main.pbxWS)
         Raise(main, "MouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
         Assert.False(main.lbxWS.Visible)
+        Dim replaced = main.pbxClose.BackgroundImage
+        Raise(main, "MouseMove", New MouseEventArgs(MouseButtons.None, 0, 5, 5, 0))
+        Assert.Throws(Of ArgumentException)(Function() replaced.Width)
     End Sub
 
     <Fact>
