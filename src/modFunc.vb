@@ -12,8 +12,8 @@ Module modFunc
             Dim s As Size = New Size(GetDeviceCaps(x, DESKTOPHORZRES), GetDeviceCaps(x, DESKTOPVERTRES))
             ' The HDC must be released before the Graphics is disposed.
             DC.ReleaseHdc(x)
-            frmMain.RealScreenH = CInt(s.Height.ToString())
-            frmMain.RealScreenW = CInt(s.Width.ToString())
+            frmMain.RealScreenH = s.Height
+            frmMain.RealScreenW = s.Width
         End Using
     End Sub
 End Module
