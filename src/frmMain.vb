@@ -39,7 +39,6 @@ Public Class frmMain
         Dim sr As IO.StreamReader
         Dim sWholeReadFile As String
         sWholeReadFile = ""
-        Dim temp As String = ""
         Dim strary() As String
         ' A missing file, an empty first line, fewer than seven fields or a non-numeric field all
         ' end in False. Fields assigned before the failure keep their new values.
