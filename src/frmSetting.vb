@@ -122,6 +122,6 @@ Public Class frmSetting
     Private Sub tmrFixSize_Tick(sender As Object, e As EventArgs) Handles tmrFixSize.Tick
         ' Every 1 ms this pins the window 400 px right of frmMain, top-aligned, overriding
         ' CenterScreen; frmMain at (100, 50) puts it at (500, 50).
-        Me.Location = New Point((frmMain.Location).X + 400, (frmMain.Location).Y)
+        Me.Location = New Point(frmMain.Location.X + 400, frmMain.Location.Y)
     End Sub
 End Class
