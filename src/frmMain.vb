@@ -34,7 +34,7 @@ Public Class frmMain
     Public VSync As Integer
     Private IsFull As Boolean = False
 
-    Private Function ReadAutopathOPT() As Boolean
+    Private Function ReadAutopatchOPT() As Boolean
         '讀取設定檔的值
         Dim sr As IO.StreamReader
         Dim sWholeReadFile As String
@@ -67,7 +67,7 @@ Label_Error:
     ''' <summary>
     ''' Rewrites the whole options file as one line with no line break. Any I/O error returns False.
     ''' </summary>
-    Public Function WriteAutopathOPT(lpWindowMode As Integer, lpWindowWSize As Integer, lpWindowHSize As Integer, lpUsingBig5 As Integer, lpUsing60FPS As Integer, lpLoginMap As Integer, lpVSync As Integer) As Boolean
+    Public Function WriteAutopatchOPT(lpWindowMode As Integer, lpWindowWSize As Integer, lpWindowHSize As Integer, lpUsingBig5 As Integer, lpUsing60FPS As Integer, lpLoginMap As Integer, lpVSync As Integer) As Boolean
         '寫入設定檔
         Dim sw As IO.StreamWriter
         Dim isw As String
@@ -107,10 +107,10 @@ Label_Error:
     Private Sub frmMain_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
         Call modFunc.GetScreenSize()
 
-        If ReadAutopathOPT() = False Then
+        If ReadAutopatchOPT() = False Then
             ' On a failed read the defaults are both written and loaded. Later saves then start
             ' from a complete record.
-            WriteAutopathOPT(1, 1024, 768, 0, 0, 0, 0)
+            WriteAutopatchOPT(1, 1024, 768, 0, 0, 0, 0)
             WindowMode = 1
             WindowWSize = 1024
             WindowHSize = 768
@@ -269,7 +269,7 @@ Label_Error:
         strary = Split(lblWS.Text, " x ")
         WindowWSize = strary(0)
         WindowHSize = strary(1)
-        WriteAutopathOPT(WindowMode, WindowWSize, WindowHSize, UsingBig5, Using60FPS, LoginMap, VSync)
+        WriteAutopatchOPT(WindowMode, WindowWSize, WindowHSize, UsingBig5, Using60FPS, LoginMap, VSync)
         lbxWS.Visible = False
     End Sub
 
@@ -282,7 +282,7 @@ Label_Error:
         ' fullscreen.
         If IsFull = True Then
             WindowMode = 1
-            WriteAutopathOPT(WindowMode, WindowWSize, WindowHSize, UsingBig5, Using60FPS, LoginMap, VSync)
+            WriteAutopatchOPT(WindowMode, WindowWSize, WindowHSize, UsingBig5, Using60FPS, LoginMap, VSync)
             pbxFull.BackgroundImage = Image.FromFile(ImagePath + "Choice1.bmp")
             IsFull = False
         Else
@@ -292,7 +292,7 @@ Label_Error:
             ' Fullscreen saves the current RealScreenW/RealScreenH values as the window size.
             WindowWSize = RealScreenW
             WindowHSize = RealScreenH
-            WriteAutopathOPT(WindowMode, WindowWSize, WindowHSize, UsingBig5, Using60FPS, LoginMap, VSync)
+            WriteAutopatchOPT(WindowMode, WindowWSize, WindowHSize, UsingBig5, Using60FPS, LoginMap, VSync)
             lblWS.Text = WindowWSize & " x " & WindowHSize
         End If
     End Sub

@@ -114,7 +114,7 @@ Public Class frmSetting
     Private Sub pbxSaveSetting_Click(sender As Object, e As EventArgs) Handles pbxSaveSetting.Click
         ' Window mode and size are passed back unchanged from frmMain. End quits the whole
         ' launcher only when the write succeeds; on failure this window stays open.
-        If frmMain.WriteAutopathOPT(frmMain.WindowMode, frmMain.WindowWSize, frmMain.WindowHSize, frmMain.UsingBig5, frmMain.Using60FPS, frmMain.LoginMap, frmMain.VSync) Then
+        If frmMain.WriteAutopatchOPT(frmMain.WindowMode, frmMain.WindowWSize, frmMain.WindowHSize, frmMain.UsingBig5, frmMain.Using60FPS, frmMain.LoginMap, frmMain.VSync) Then
             End
         End If
     End Sub
