@@ -8,10 +8,10 @@ Module modFunc
     ''' </summary>
     Public Sub GetScreenSize()
         Using DC As Graphics = Graphics.FromHwnd(IntPtr.Zero)
-            Dim x As IntPtr = DC.GetHdc
-            Dim s As Size = New Size(GetDeviceCaps(x, DESKTOPHORZRES), GetDeviceCaps(x, DESKTOPVERTRES))
+            Dim hdc As IntPtr = DC.GetHdc
+            Dim s As Size = New Size(GetDeviceCaps(hdc, DESKTOPHORZRES), GetDeviceCaps(hdc, DESKTOPVERTRES))
             ' The HDC must be released before the Graphics is disposed.
-            DC.ReleaseHdc(x)
+            DC.ReleaseHdc(hdc)
             frmMain.RealScreenH = s.Height
             frmMain.RealScreenW = s.Width
         End Using
